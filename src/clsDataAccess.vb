@@ -1,5 +1,5 @@
 Option Explicit On
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports System.Data.SqlClient
 
 ''' <summary>

@@ -152,7 +152,7 @@ Public Class clsScorekeeper
                            Where val.Attribute("number").Value = iPlayerNum _
                            Select val
 
-            For Each val In players
+            For Each val As XElement In players
                 iSum += CInt(val.Value)
             Next
 

@@ -422,14 +422,14 @@ Public Class frmGameResults
                             ' The stat type ID is the column name minus the sStatColName prefix.
                             ' For "stat7": length 5, 5 - 4 = 1, Right gives "7", converted to 7.
                             ' Any stat column must keep this prefix-plus-ID form.
-                            iStatTypeID = Right(dgv.Columns(iColCtr).Name, dgv.Columns(iColCtr).Name.Length - sStatColName.Length)
+                            iStatTypeID = Microsoft.VisualBasic.Right(dgv.Columns(iColCtr).Name, dgv.Columns(iColCtr).Name.Length - sStatColName.Length)
 
                             'find the stat for the given season player, stat type, and column
-                            Dim Stats = From Stats As DataRow _
+                            Dim Stats = From Stat As DataRow _
                                         In dtbl _
-                                        Where Stats("Stat_Type_ID") = iStatTypeID _
-                                            And Stats("Season_Player_ID") = iSeasonPlayerID _
-                                        Select Stats
+                                        Where Stat("Stat_Type_ID") = iStatTypeID _
+                                            And Stat("Season_Player_ID") = iSeasonPlayerID _
+                                        Select Stat
 
                             'if a row is found, then display the stat in the grid
                             If Stats(0) IsNot Nothing Then
@@ -469,13 +469,13 @@ Public Class frmGameResults
                 For iColCtr = 0 To dgv.Columns.Count - 1
                     'Read the column to see what value to set. The column name is the
                     'the season player id and the stat type.
-                    iStatTypeID = Right(dgv.Columns(iColCtr).Name, dgv.Columns(iColCtr).Name.Length - sStatColName.Length)
+                    iStatTypeID = Microsoft.VisualBasic.Right(dgv.Columns(iColCtr).Name, dgv.Columns(iColCtr).Name.Length - sStatColName.Length)
 
                     'find the stat for the given season player, stat type, and column
-                    Dim Stats = From Stats As DataRow _
+                    Dim Stats = From Stat As DataRow _
                                 In dtbl _
-                                Where Stats("Stat_Type_ID") = iStatTypeID _
-                                    Select Stats
+                                Where Stat("Stat_Type_ID") = iStatTypeID _
+                                    Select Stat
 
                     'if a row is found, then display the stat in the grid
                     If Stats(0) IsNot Nothing Then
@@ -552,7 +552,7 @@ Public Class frmGameResults
             'total & team total for stat being updated and display in the team total
             'grid
             'if the opponent team, then only need to get the opponent
-            bIsOurTeam = IIf(Left(dgv.Name, sPlayerTotalGridName.Length) = sPlayerTotalGridName, True, False)
+            bIsOurTeam = IIf(Microsoft.VisualBasic.Left(dgv.Name, sPlayerTotalGridName.Length) = sPlayerTotalGridName, True, False)
 
             ' The name test is a prefix match. The totals grid "dgvPlayResults" and period grids
             ' such as "dgvPlayResults3" all count as our team, while opponent grids start with
@@ -578,7 +578,7 @@ Public Class frmGameResults
                 End If
 
                 'get the stat type in order to map to a variable in the team totals tab
-                iStatTypeID = Right(dgv.Columns(iColumnIndex).Name, dgv.Columns(iColumnIndex).Name.Length - sStatColName.Length)
+                iStatTypeID = Microsoft.VisualBasic.Right(dgv.Columns(iColumnIndex).Name, dgv.Columns(iColumnIndex).Name.Length - sStatColName.Length)
                 'update our team's stat in the totals grid and then update the %'s
                 Call UpdateTeamStat(iStatTypeID, iTeamTotal, True)
 
@@ -587,7 +587,7 @@ Public Class frmGameResults
                 GetOpponentTotal(iRowIndex, iColumnIndex, iPlayerTotal, iTeamTotal)
 
                 'get the stat type in order to map to a variable in the team totals tab
-                iStatTypeID = Right(dgv.Columns(iColumnIndex).Name, dgv.Columns(iColumnIndex).Name.Length - sStatColName.Length)
+                iStatTypeID = Microsoft.VisualBasic.Right(dgv.Columns(iColumnIndex).Name, dgv.Columns(iColumnIndex).Name.Length - sStatColName.Length)
                 'update the opponent's stat in the totals grid and then update the %'s
                 Call UpdateTeamStat(iStatTypeID, iTeamTotal, False)
             End If
@@ -875,10 +875,10 @@ Public Class frmGameResults
     ''' </summary>
     Private Function GetStatType(ByVal iStatTypeID As Integer) As clsScorekeeper.StatField
         Try
-            Dim StatType = From StatType As DataRow _
+            Dim StatType = From StatTypeRow As DataRow _
                     In dtblStatTypes _
-                    Where StatType("Stat_Type_ID") = iStatTypeID _
-                    Select StatType
+                    Where StatTypeRow("Stat_Type_ID") = iStatTypeID _
+                    Select StatTypeRow
 
             ' Stat_Type must match a StatField member name exactly, or Enum.Parse throws. An ID
             ' missing from dtblStatTypes gives Nothing from StatType(0), and the field read then
@@ -951,7 +951,7 @@ Public Class frmGameResults
                     If tabTempPage.Name <> sPlayerTotalTabName Then
                         'get the period from the name of the tab page
                         'this should return 1 thru the number of periods
-                        iPeriod = Right(tabTempPage.Name, tabTempPage.Name.Length - sPlayerPeriodTabName.Length)
+                        iPeriod = Microsoft.VisualBasic.Right(tabTempPage.Name, tabTempPage.Name.Length - sPlayerPeriodTabName.Length)
 
                         'read each control on the tab page
                         For Each control As Object In tabTempPage.Controls
@@ -973,7 +973,7 @@ Public Class frmGameResults
                                         If iColCtr = 0 Then
                                             iSeasonPlayerID = dgvTeamPlayerStats.Rows(i).Cells(iColCtr).Value
                                         ElseIf iColCtr > 1 Then
-                                            iStatTypeID = Right(dgvTeamPlayerStats.Columns(iColCtr).Name, _
+                                            iStatTypeID = Microsoft.VisualBasic.Right(dgvTeamPlayerStats.Columns(iColCtr).Name, _
                                                                 dgvTeamPlayerStats.Columns(iColCtr).Name.Length - _
                                                                 sStatColName.Length)
 
@@ -1020,7 +1020,7 @@ Public Class frmGameResults
                     tabTempPage = tabObj
                     'get the period from the name of the tab page
                     'this should return 1 thru the number of periods
-                    iPeriod = Right(tabTempPage.Name, tabTempPage.Name.Length - sOppPeriodTabName.Length)
+                    iPeriod = Microsoft.VisualBasic.Right(tabTempPage.Name, tabTempPage.Name.Length - sOppPeriodTabName.Length)
 
                     'read each control on the tab page
                     For Each control As Object In tabTempPage.Controls
@@ -1033,7 +1033,7 @@ Public Class frmGameResults
 
                                 'Read the column to see what value to set. The column name is the
                                 'the season player id and the stat type.
-                                iStatTypeID = Right(dgvOpp.Columns(i).Name, _
+                                iStatTypeID = Microsoft.VisualBasic.Right(dgvOpp.Columns(i).Name, _
                                                     dgvOpp.Columns(i).Name.Length - _
                                                     sStatColName.Length)
                                 'if the stat value is not blank or 0, then insert it into the database

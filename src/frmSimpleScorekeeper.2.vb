@@ -274,6 +274,10 @@ Partial Public Class frmSimpleScorekeeper
                     sk.CreateGame(frmNG.HomeTeam, frmNG.VisitingTeam, frmNG.GameDate)
                     MsgBox("Game Created!")
 
+                    'Start from an empty log and zero totals
+                    dtblPlays.Rows.Clear()
+                    ShowTeamStats()
+
                     'Get Game Info
                     sk.GetGameInfo(strHomeNam, strVisNam, dtGameDate)
 

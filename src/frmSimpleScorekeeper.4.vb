@@ -469,4 +469,121 @@ Partial Public Class frmSimpleScorekeeper
         End Try
     End Sub
 
+    Private Sub cmdKey6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKey6.Click
+        Try
+            KeyPadNumberSelected(6)
+        Catch ex As Exception
+            Dim et As New clsErrorHandler
+            notify.ErrorNotification("Problem with selection.", et.InsertError("frmSimpleScorekeeper.cmdKey6_Click->" & ex.Message), "Program Error")
+        End Try
+    End Sub
+
+    Private Sub cmdKey7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKey7.Click
+        Try
+            KeyPadNumberSelected(7)
+        Catch ex As Exception
+            Dim et As New clsErrorHandler
+            notify.ErrorNotification("Problem with selection.", et.InsertError("frmSimpleScorekeeper.cmdKey7_Click->" & ex.Message), "Program Error")
+        End Try
+    End Sub
+
+    Private Sub cmdKey8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKey8.Click
+        Try
+            KeyPadNumberSelected(8)
+        Catch ex As Exception
+            Dim et As New clsErrorHandler
+            notify.ErrorNotification("Problem with selection.", et.InsertError("frmSimpleScorekeeper.cmdKey8_Click->" & ex.Message), "Program Error")
+        End Try
+    End Sub
+
+    Private Sub cmdKey9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKey9.Click
+        Try
+            KeyPadNumberSelected(9)
+        Catch ex As Exception
+            Dim et As New clsErrorHandler
+            notify.ErrorNotification("Problem with selection.", et.InsertError("frmSimpleScorekeeper.cmdKey9_Click->" & ex.Message), "Program Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Home and Vis choose the side the keypad selects for and clear the box; until a digit
+    ''' follows, no player of that side is selected.
+    ''' </summary>
+    Private Sub cmdKeyPadHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKeyPadHome.Click
+        Try
+            bHomePlayerSelected = True
+            txtKeyPadVal.Text = ""
+            iSelHomePlayer = -1
+        Catch ex As Exception
+            Dim et As New clsErrorHandler
+            notify.ErrorNotification("Problem with selection.", et.InsertError("frmSimpleScorekeeper.cmdKeyPadHome_Click->" & ex.Message), "Program Error")
+        End Try
+    End Sub
+
+    Private Sub cmdKeyPadVis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKeyPadVis.Click
+        Try
+            bHomePlayerSelected = False
+            txtKeyPadVal.Text = ""
+            iSelVisPlayer = -1
+        Catch ex As Exception
+            Dim et As New clsErrorHandler
+            notify.ErrorNotification("Problem with selection.", et.InsertError("frmSimpleScorekeeper.cmdKeyPadVis_Click->" & ex.Message), "Program Error")
+        End Try
+    End Sub
+
+    Private Sub cmdStartStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStartStop.Click
+        Try
+            If GameTimer.Enabled Then
+                GameTimer.Stop()
+                cmdStartStop.Text = "Start"
+            Else
+                GameTimer.Start()
+                cmdStartStop.Text = "Stop"
+            End If
+        Catch ex As Exception
+            Dim et As New clsErrorHandler
+            notify.ErrorNotification("Problem with selection.", et.InsertError("frmSimpleScorekeeper.cmdStartStop_Click->" & ex.Message), "Program Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Counts the clock down one second, borrowing a minute at :00 (03:00 becomes 02:59), and
+    ''' stops it at 00:00.
+    ''' </summary>
+    Private Sub GameTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GameTimer.Tick
+        Try
+            Dim iMin As Integer = CInt(txtMinutes.Text)
+            Dim iSec As Integer = CInt(txtSeconds.Text)
+
+            If iSec > 0 Then
+                iSec -= 1
+            ElseIf iMin > 0 Then
+                iMin -= 1
+                iSec = 59
+            End If
+            If iMin = 0 And iSec = 0 Then
+                GameTimer.Stop()
+                cmdStartStop.Text = "Start"
+            End If
+
+            txtMinutes.Text = iMin.ToString.PadLeft(2, "0"c)
+            txtSeconds.Text = iSec.ToString.PadLeft(2, "0"c)
+        Catch ex As Exception
+            GameTimer.Stop()
+            Dim et As New clsErrorHandler
+            notify.ErrorNotification("Problem with the game clock.", et.InsertError("frmSimpleScorekeeper.GameTimer_Tick->" & ex.Message), "Program Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The clock as the boxes show it, e.g. "07:45".
+    ''' </summary>
+    Private Function GetGameTime() As String
+        Try
+            Return txtMinutes.Text & ":" & txtSeconds.Text
+        Catch ex As Exception
+            Throw New Exception("GetGameTime->" & ex.Message, ex)
+        End Try
+    End Function
+
 End Class
