@@ -22,6 +22,8 @@ Public Class frmDrillSelect
             Me.drill = New clsDrills
             Me.notify = New clsNotify
             Me.util = New clsUtilityLib
+            ' The drill library's tables are made the first time it is opened.
+            If Not Me.drill.DrillTablesExist() Then Me.drill.CreateDrillTables()
 
             ' The list boxes are filled before the grid because FillDataGrid builds its filters
             ' from their current selections.
