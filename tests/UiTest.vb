@@ -77,7 +77,7 @@ Public MustInherit Class UiTest
     End Sub
 
     Protected Function DialogsNamed(ByVal sFormName As String) As List(Of String)
-        Return lstDialogs.Where(Function(s) s.StartsWith(sFormName & "|")).ToList()
+        Return lstDialogs.Where(Function(s) s.StartsWith(sFormName)).ToList()
     End Function
 
     Protected Sub AssertNoErrorDialog()
