@@ -81,7 +81,7 @@ Public MustInherit Class UiTest
     End Function
 
     Protected Sub AssertNoErrorDialog()
-        Assert.Empty(DialogsNamed("frmErrorDialog"))
+        Assert.True(DialogsNamed("frmErrorDialog").Count = 0, String.Join(" // ", DialogsNamed("frmErrorDialog")))
     End Sub
 
     Private Shared Function MessageText(ByVal frm As Form) As String
@@ -99,37 +99,39 @@ Public MustInherit Class UiTest
         Return Nothing
     End Function
 
-    Private bWatching As Boolean = False
-
+    ''' <summary>
+    ''' A dialog is marked before it is answered, so that a dialog that the answer opens in turn
+    ''' (a message box after Save) is answered by a later tick.
+    ''' </summary>
     Private Sub WatchDialogs(ByVal sender As Object, ByVal e As EventArgs)
-        If bWatching Then Return
-        bWatching = True
-        Try
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not frm.Visible OrElse Not frm.Modal OrElse frm.Tag Is "answered" Then Continue For
-                Dim sEntry As String = frm.GetType().Name & "|" & frm.Text & "|" & MessageText(frm)
-                If TypeOf frm Is frmErrorDialog Then
-                    Dim sLogged As String = ""
-                    Call New clsDataAccess().ExecScalarSQL("SELECT Error_Text FROM Error_Log ORDER BY Error_ID DESC", sLogged)
-                    sEntry &= CType(frm, frmErrorDialog).lblErrorMsg.Text & " " & sLogged
-                End If
-                If Answer IsNot Nothing AndAlso Answer(frm) Then
-                    lstDialogs.Add(sEntry)
-                    frm.Tag = "answered"
-                ElseIf frm.GetType().Name = "frmAddKey" Then
-                    lstDialogs.Add(sEntry)
-                    frm.Tag = "answered"
-                    FindButton(frm, "Cancel").PerformClick()
-                ElseIf frm.GetType().Name = "MessageBoxForm" OrElse frm.GetType().Name = "frmErrorDialog" Then
-                    lstDialogs.Add(sEntry)
-                    frm.Tag = "answered"
-                    Dim btn As Button = FindButton(frm, "OK", "Yes", "Exit")
-                    If btn IsNot Nothing Then btn.PerformClick() Else frm.Close()
-                End If
-            Next
-        Finally
-            bWatching = False
-        End Try
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not frm.Visible OrElse Not frm.Modal OrElse frm.Tag Is "answered" Then Continue For
+            Dim sEntry As String = frm.GetType().Name & "|" & frm.Text & "|" & MessageText(frm)
+            If TypeOf frm Is frmErrorDialog Then
+                Dim sLogged As String = ""
+                Call New clsDataAccess().ExecScalarSQL("SELECT Error_Text FROM Error_Log ORDER BY Error_ID DESC", sLogged)
+                sEntry &= CType(frm, frmErrorDialog).lblErrorMsg.Text & " " & sLogged
+            End If
+            frm.Tag = "answered"
+            lstDialogs.Add(sEntry)
+            ' Answered from the message queue, not inside Tick: Mono does not tick a timer again
+            ' while its Tick handler runs, and an answer may open a dialog in turn.
+            Dim frmDialog As Form = frm
+            frm.BeginInvoke(New MethodInvoker(Sub() AnswerDialog(frmDialog, sEntry)))
+        Next
+    End Sub
+
+    Private Sub AnswerDialog(ByVal frm As Form, ByVal sEntry As String)
+        If Answer IsNot Nothing AndAlso Answer(frm) Then
+        ElseIf TypeOf frm Is frmAddKey Then
+            FindButton(frm, "Cancel").PerformClick()
+        ElseIf frm.GetType().Name = "MessageBoxForm" OrElse TypeOf frm Is frmErrorDialog Then
+            Dim btn As Button = FindButton(frm, "OK", "Yes", "Exit")
+            If btn IsNot Nothing Then btn.PerformClick() Else frm.Close()
+        Else
+            frm.Tag = Nothing
+            lstDialogs.Remove(sEntry)
+        End If
     End Sub
 
     ''' <summary>Opens frmMain as the program does and waits for its start (the key check) to end.</summary>
