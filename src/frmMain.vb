@@ -241,6 +241,8 @@ Public Class frmMain
             Else
                 'We have teams and seasons
                 cmdSeasons.ForeColor = Color.FromKnownColor(KnownColor.ControlText)
+                cmdSeasons.Enabled = True
+                SeasonsToolStripMenuItem.Enabled = True
                 ' The formation and player checks are independent, so both can appear in the list
                 ' at once.
                 schemes.Season_ID = CInt(cbSeasons.SelectedValue)

@@ -64,7 +64,7 @@ Public MustInherit Class UiTest
                       tmr.Dispose()
                       evDone.Set()
                   End Sub)
-        If Not evDone.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI steps did not finish")
+        If Not evDone.Wait(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("UI steps did not finish; dialogs: " & String.Join(" // ", lstDialogs) & "; open: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & If(f.Modal, "(modal)", ""))))
         If exCaught IsNot Nothing Then ExceptionDispatchInfo.Capture(exCaught).Throw()
     End Sub
 

@@ -1,0 +1,44 @@
+Imports System.IO
+
+''' <summary>frmMain after Tools > Backup / Restore.</summary>
+Public Class MainWindowTests
+    Inherits UiTest
+
+    <Fact>
+    Public Sub RestoreIntoEmptyProgramEnablesSeasons()
+        Dim iTeamID = AddTeam("Hawks")
+        AddSeason(iTeamID, "Winter")
+        Dim sBackupDir = Path.Combine(sDir, "backup")
+        Directory.CreateDirectory(sBackupDir)
+        File.Copy(Path.Combine(sDir, "ScorekeeperDB.mdb"), Path.Combine(sBackupDir, "ScorekeeperDB.mdb"), True)
+        File.Copy(Path.Combine(sDir, "ScorekeeperDB.clean"), Path.Combine(sDir, "ScorekeeperDB.mdb"), True)
+        Directory.SetCurrentDirectory(sDir)
+
+        Dim sSeasonsShown As String = ""
+        Answer = Function(dlg As Form)
+                     If TypeOf dlg Is frmBackup Then
+                         CType(dlg, frmBackup).TabControl1.SelectedTab = CType(dlg, frmBackup).tabRestore
+                         CType(dlg, frmBackup).txtRestoreFolder.Text = sBackupDir
+                         CType(dlg, frmBackup).cmdRestore.PerformClick()
+                         Return True
+                     ElseIf TypeOf dlg Is frmAddSeason Then
+                         Dim frmSeason = CType(dlg, frmAddSeason)
+                         sSeasonsShown = frmSeason.cbTeams.Text & ":" & String.Join(",", frmSeason.dgvSeasons.Rows.Cast(Of DataGridViewRow)().SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value))))
+                         frmSeason.Close()
+                         Return True
+                     End If
+                     Return False
+                 End Function
+        OnUi(Sub()
+                 Dim frm As frmMain = OpenMain()
+                 Assert.False(frm.cmdSeasons.Enabled)
+                 frm.BackupRestoreToolStripMenuItem.PerformClick()
+                 Assert.True(frm.cmdSeasons.Enabled)
+                 Assert.True(frm.SeasonsToolStripMenuItem.Enabled)
+                 frm.cmdSeasons.PerformClick()
+                 AssertNoErrorDialog()
+             End Sub)
+        Assert.StartsWith("Hawks:", sSeasonsShown)
+        Assert.Contains("Winter", sSeasonsShown)
+    End Sub
+End Class
