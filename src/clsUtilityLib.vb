@@ -800,7 +800,10 @@ Public Class clsUtilityLib
                     ' rows only.
                     dgvDataGrid.Rows.RemoveAt(i)
                     dgvDataGrid.Rows.Insert(i - 1, row)
+                    ' Mono leaves the row that slid into the old place selected as well.
+                    dgvDataGrid.ClearSelection()
                     dgvDataGrid.Rows(i - 1).Selected = True
+                    Exit For
                 End If
             Next
 
@@ -821,8 +824,8 @@ Public Class clsUtilityLib
             'if the row count = 1, then moving it down won't do anything
             'In a for loop, i is incremented by 1 once you return to the for statement
             iNew = -1
-            ' Stops at Count - 2, so the last row is never moved down. Only the last row moved is
-            ' reselected below.
+            ' Stops at Count - 2, so the last row is never moved down. Only the first selected row
+            ' is moved, and it is reselected below.
             For i = 0 To dgvDataGrid.Rows.Count - 2
                 If dgvDataGrid.Rows(i).Selected Then
                     'remove from where it's at and then move it one down
@@ -830,11 +833,13 @@ Public Class clsUtilityLib
                     dgvDataGrid.Rows.RemoveAt(i)
                     dgvDataGrid.Rows.Insert(i + 1, row)
                     iNew = i + 1
+                    Exit For
                 End If
             Next
 
             'select the new row
             If iNew > -1 Then
+                dgvDataGrid.ClearSelection()
                 dgvDataGrid.Rows(iNew).Selected = True
             End If
 

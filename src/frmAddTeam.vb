@@ -48,7 +48,7 @@ Public Class frmAddTeam
 
     End Sub
 
-    Private Sub pageUpdateTeam_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles pageUpdateTeam.Enter
+    Private Sub pageUpdateTeam_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
 
         Try
             ' Reloading from storage here throws away any unsaved edits or moves when the user
@@ -71,7 +71,7 @@ Public Class frmAddTeam
             End With
 
             With dgvTeams
-                .EditMode = DataGridViewEditMode.EditOnEnter
+                .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
                 .Name = "dgvTeams"
                 .Location = New Point(8, 8)
                 .Size = New Size(500, 300)

@@ -37,7 +37,7 @@ Partial Class frmDrillAgeGroupEdit
         Me.dgvAgeGroups.AllowUserToAddRows = False
         Me.dgvAgeGroups.AllowUserToDeleteRows = False
         Me.dgvAgeGroups.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgvAgeGroups.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnEnter
+        Me.dgvAgeGroups.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnKeystrokeOrF2
         Me.dgvAgeGroups.Location = New System.Drawing.Point(3, 3)
         Me.dgvAgeGroups.MultiSelect = False
         Me.dgvAgeGroups.Name = "dgvAgeGroups"

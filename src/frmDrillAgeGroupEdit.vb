@@ -37,7 +37,7 @@ Public Class frmDrillAgeGroupEdit
             End With
 
             With Me.dgvAgeGroups
-                .EditMode = DataGridViewEditMode.EditOnEnter
+                .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
                 .Name = "dgvAgeGroups"
                 .Location = New Point(8, 8)
                 .Size = New Size(500, 300)

@@ -30,7 +30,7 @@ Public Class frmEditAllPlayers
             dgvPlayers.ColumnHeadersDefaultCellStyle.Font = New Font(dgvPlayers.Font, FontStyle.Bold)
 
             With dgvPlayers
-                .EditMode = DataGridViewEditMode.EditOnEnter
+                .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
                 .Name = "dgvPlayers"
                 .Location = New Point(8, 8)
                 .Size = New Size(500, 300)
@@ -154,8 +154,8 @@ Public Class frmEditAllPlayers
                 dgvPlayers.Rows(rowid).Cells("Email").Value = util.DsStrField(dt, rowid, "Email", False, Nothing)
                 dgvPlayers.Rows(rowid).Cells("Player_Comments").Value = util.DsStrField(dt, rowid, "Player_Comments", False, Nothing)
                 ' Is_Active comes back as an integer, defaulting to 0, and the checkbox cell gets
-                ' the text True or False. CBool on save turns that back into a Boolean.
-                dgvPlayers.Rows(rowid).Cells("Is_Active").Value = util.BoolToString(util.DsIntField(dt, rowid, "Is_Active", 0), "True", "False")
+                ' it as a Boolean.
+                dgvPlayers.Rows(rowid).Cells("Is_Active").Value = CBool(util.DsIntField(dt, rowid, "Is_Active", 0))
             Next
         Catch ex As Exception
             Throw New Exception("frmEditAllPlayers.FillPlayerDataGrid->" & ex.Message, ex)

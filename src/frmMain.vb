@@ -797,12 +797,15 @@ Public Class frmMain
                                                                                                         "Program Error")
         End Try
     End Sub
-    Private Sub dgvGames_RowHeaderMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvGames.RowHeaderMouseDoubleClick
+    Private Sub dgvGames_RowHeaderMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvGames.CellMouseDoubleClick
         Try
+            ' Mono raises no RowHeaderMouseDoubleClick, so a double-click anywhere on a game's row
+            ' opens it, but not one on its Lineups and Results buttons.
+            If e.RowIndex < 0 OrElse (e.ColumnIndex >= 0 AndAlso TypeOf dgvGames.Columns(e.ColumnIndex) Is DataGridViewButtonColumn) Then Exit Sub
             'open this games editing form.
             Dim frmEditGme As New frmEditGame
-            ' The game is taken from the selected row, not from e.RowIndex.
-            frmEditGme.Game_ID = CInt(dgvGames.SelectedRows(0).Cells("Game_ID").Value.ToString)
+            ' The game is taken from the row double-clicked: a cell's double-click selects no row.
+            frmEditGme.Game_ID = CInt(dgvGames.Rows(e.RowIndex).Cells("Game_ID").Value.ToString)
             frmEditGme.ShowDialog()
             'Maybe the date was changed, so reload the grid just in case to ensure it goes in the right order
             If frmEditGme.GameUpdated Then

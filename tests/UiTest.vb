@@ -65,6 +65,7 @@ Public MustInherit Class UiTest
                       evDone.Set()
                   End Sub)
         If Not evDone.Wait(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("UI steps did not finish; dialogs: " & String.Join(" // ", lstDialogs) & "; open: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & If(f.Modal, "(modal)", ""))))
+        If exAnswer IsNot Nothing Then ExceptionDispatchInfo.Capture(exAnswer).Throw()
         If exCaught IsNot Nothing Then ExceptionDispatchInfo.Capture(exCaught).Throw()
     End Sub
 
@@ -121,7 +122,18 @@ Public MustInherit Class UiTest
         Next
     End Sub
 
+    Private exAnswer As Exception
+
     Private Sub AnswerDialog(ByVal frm As Form, ByVal sEntry As String)
+        Try
+            AnswerDialogAsUser(frm, sEntry)
+        Catch ex As Exception
+            If exAnswer Is Nothing Then exAnswer = ex
+            frm.Close()
+        End Try
+    End Sub
+
+    Private Sub AnswerDialogAsUser(ByVal frm As Form, ByVal sEntry As String)
         If Answer IsNot Nothing AndAlso Answer(frm) Then
         ElseIf TypeOf frm Is frmAddKey Then
             FindButton(frm, "Cancel").PerformClick()
