@@ -123,7 +123,7 @@ Public Class frmAddTeam
 
             Dim dr() As String = New String(3) {}
 
-            ' Enter fires every time the tab gains focus. Without this Clear, each visit would add
+            ' This runs every time a tab is chosen. Without this Clear, each visit would add
             ' the rows again.
             dgvTeams.Rows.Clear()
 
