@@ -103,6 +103,13 @@ Public Class ctrlLineups
             ' player stays out.
             If dt.Rows.Count > 0 Then
 
+                ' The scheme is taken from the last row's position, so all rows of one period are
+                ' expected to share a scheme. It is chosen before the placements are read back,
+                ' because choosing a scheme puts every player out.
+                oPosition.Position_ID = util.DsIntField(dt, dt.Rows.Count - 1, "Position_ID", 0)
+                oPosition.GetPositionForID()
+                cbSchemes.SelectedValue = oPosition.Scheme_ID
+
                 For i = 0 To dt.Rows.Count - 1
                     oPlayer.Player_ID = util.DsIntField(dt, i, "Player_ID", 0)
                     oPlayer.GetPlayerForID(-1)
@@ -115,12 +122,6 @@ Public Class ctrlLineups
                     End If
 
                 Next
-
-                ' The scheme is taken from the last row's position, so all rows of one period are
-                ' expected to share a scheme. Selecting a different scheme raises
-                ' SelectedIndexChanged, which redraws the empty scheme before the placements are
-                ' shown.
-                cbSchemes.SelectedValue = oPosition.Scheme_ID
 
                 DisplayPositionsOnGrid()
 
@@ -214,7 +215,9 @@ Public Class ctrlLineups
                 End If
             Next
 
-            For Each ctl In pnlTeamPlayers.Controls
+            ' A copy of the list is walked, because removing from the list being walked skips
+            ' every other label.
+            For Each ctl In pnlTeamPlayers.Controls.Cast(Of Control)().ToList()
                 If ctl.GetType.Equals(l.GetType) Then
                     ctl.BackColor = Color.Transparent
                     pnlTeamPlayers.Controls.Remove(ctl)
@@ -589,6 +592,13 @@ Public Class ctrlLineups
                     End If
                 End If
             Next
+            ' Every player is out until placed on the new scheme. The first scheme is laid out
+            ' while the control loads, before ShowPlayers has built the list.
+            If hashPlayerPositions IsNot Nothing Then
+                For Each sPlayerName As String In New ArrayList(hashPlayerPositions.Keys)
+                    hashPlayerPositions(sPlayerName) = sOutText
+                Next
+            End If
 
             Label1.Visible = False
             Label1.BackColor = OpenPositionColor
@@ -680,7 +690,7 @@ Public Class ctrlLineups
             Dim oPlayer As New clsPlayers
             Dim oPlayerPosition As clsPlayerPositions
             Dim Entry As IDictionaryEnumerator
-            Dim oPosition As New clsPositions
+            Dim oPosition As clsPositions
             oPlayerPosition = New clsPlayerPositions
             oPlayerPosition.Game_ID = iGameID
             oPlayerPosition.Period_Number = iPeriodNum
@@ -700,6 +710,8 @@ Public Class ctrlLineups
                     ' The player is found by season and name, which again relies on names being
                     ' unique within the season.
                     oPlayer.GetPlayerForSeasonAndName()
+                    ' A fresh object per entry, so no entry keeps the previous entry's Position_ID.
+                    oPosition = New clsPositions
                     oPosition.Scheme_ID = cbSchemes.SelectedValue
                     oPosition.Position_Name = Entry.Value
                     ' Each position is looked up in the scheme selected at save time.
@@ -727,11 +739,10 @@ Public Class ctrlLineups
         Try
 
             ' Repeats the load sequence after clearing the grid and roster, which reloads the
-            ' lineup from the database.
+            ' lineup from the database. The panels' handlers stay joined from the load.
             ClearPositionsOnGrid()
             SetupScheme()
             ShowPlayers()
-            SetupPanels()
             GetExistingLineup()
 
             'Need to clean stats in game screen.

@@ -128,9 +128,15 @@ Public Class frmSetLineups
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A period's Reset shows its saved lineup again, so the counts are rebuilt from the saved
+    ''' lineups.
+    ''' </summary>
     Private Sub GridReset()
         Try
-
+            dtblPlayerPos = BuildPlayerPositionDataTable()
+            AddPositionRowsForGame()
+            dgvPositions.DataSource = dtblPlayerPos
         Catch ex As Exception
             Throw New Exception("frmSetLineups.GridReset->" & ex.Message, ex)
         End Try
