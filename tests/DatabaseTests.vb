@@ -39,7 +39,8 @@ Public Class DatabaseTests
     Public Sub ErrorLogRowIsReadByErrorDialog()
         Dim iErrorID = New clsErrorHandler().InsertError("frmTest.Handler->broken")
         Assert.True(iErrorID > 0)
-        Assert.Equal("15-Dec-2026".Length, CStr(Query("SELECT Error_Date FROM Error_Log WHERE Error_ID = " & iErrorID).Rows(0)(0)).Length)
+        ' Format('15-Dec-2026', 'dd-mmm-yyyy') gives the date back as the program wrote it.
+        Assert.Equal(Format(Today, "dd-MMM-yyyy"), Query("SELECT Error_Date FROM Error_Log WHERE Error_ID = " & iErrorID).Rows(0)(0))
         OnUi(Sub()
                  Dim dlg As New frmErrorDialog
                  dlg.Error_ID = iErrorID

@@ -46,8 +46,7 @@ Public Class LineupTests
                  End Function
         OnUi(Sub()
                  Dim frm As frmMain = OpenMain()
-                 GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
-                     .Invoke(frm.dgvGames, {New DataGridViewCellEventArgs(frm.dgvGames.Columns("cmdLineups").Index, 0)})
+                 ClickGamesGridButton(frm, "cmdLineups", 0)
                  AssertNoErrorDialog()
              End Sub)
     End Sub

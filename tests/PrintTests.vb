@@ -132,8 +132,7 @@ Public Class PrintTests
                  End Function
         OnUi(Sub()
                  Dim frm As frmMain = OpenMain()
-                 GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
-                     .Invoke(frm.dgvGames, {New DataGridViewCellEventArgs(frm.dgvGames.Columns("cmdLineups").Index, 1)})
+                 ClickGamesGridButton(frm, "cmdLineups", 1)
                  AssertNoErrorDialog()
              End Sub)
         ' The second game's sheet: its lineup, and the season's per-game averages going into it.

@@ -146,6 +146,12 @@ Public MustInherit Class UiTest
         End If
     End Sub
 
+    ''' <summary>Clicks a button cell of the games grid (Lineups or Results) of a game's row.</summary>
+    Protected Shared Sub ClickGamesGridButton(ByVal frm As frmMain, ByVal sColumn As String, ByVal iRow As Integer)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
+            .Invoke(frm.dgvGames, {New DataGridViewCellEventArgs(frm.dgvGames.Columns(sColumn).Index, iRow)})
+    End Sub
+
     ''' <summary>Opens frmMain as the program does and waits for its start (the key check) to end.</summary>
     Protected Function OpenMain() As frmMain
         Dim frm As New frmMain
