@@ -17,6 +17,7 @@ Public MustInherit Class UiTest
     Private Shared thUi As Thread
 
     Protected ReadOnly lstDialogs As New List(Of String)
+    Private ReadOnly lstAnswered As New List(Of Form)
     ''' <summary>A test's own answer to a dialog; True when it has answered it.</summary>
     Protected Answer As Func(Of Form, Boolean)
 
@@ -54,7 +55,10 @@ Public MustInherit Class UiTest
                           exCaught = ex
                       End Try
                       Try
-                          For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                          ' Dialogs that were shown modally stay owned, undisposed, by the window
+                          ' under them; left to the finalizer, they lay out a disposed owner. The
+                          ' newest go first.
+                          For Each frm As Form In Enumerable.Reverse(lstAnswered).Concat(Application.OpenForms.Cast(Of Form)).ToList()
                               frm.Dispose()
                           Next
                           Application.DoEvents()
@@ -115,6 +119,7 @@ Public MustInherit Class UiTest
             End If
             frm.Tag = "answered"
             lstDialogs.Add(sEntry)
+            lstAnswered.Add(frm)
             ' Answered from the message queue, not inside Tick: Mono does not tick a timer again
             ' while its Tick handler runs, and an answer may open a dialog in turn.
             Dim frmDialog As Form = frm
