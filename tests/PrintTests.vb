@@ -9,7 +9,7 @@ Imports System.Threading
 Public Class PrintTests
     Inherits UiTest
 
-    Private ReadOnly sPdfDir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+    Private ReadOnly sPdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
     Private ReadOnly lstBefore As List(Of String)
     Private iSeasonID As Integer
 
