@@ -20,8 +20,8 @@ Public Class frmPlayerStatRpt
             game = New clsGames
             notify = New clsNotify
 
+            ' Binding the list selects its first player, which shows that player's stats.
             myutil.FillPlayersListBox(lstPlayers, clsScoreKeepUtilLib.LimitPlayerResults.LimitByTeam, , iTeamID)
-            ShowPlayerStats()
         Catch ex As Exception
             Dim myError As New clsErrorHandler
             notify.ErrorNotification("Could not load form.", myError.InsertError("frmPlayerStatRpt.frmPlayerStatRpt_Load->" & ex.Message), "Program Error")
@@ -30,8 +30,6 @@ Public Class frmPlayerStatRpt
 
     Private Sub lstPlayers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstPlayers.SelectedIndexChanged
         Try
-            ' The list raises this while Load binds it, before the classes exist.
-            If stat Is Nothing Then Exit Sub
             ShowPlayerStats()
         Catch ex As Exception
             Dim myError As New clsErrorHandler
