@@ -1170,7 +1170,9 @@ Public Class frmMain
             stat.Season_ID = CInt(cbSeasons.SelectedValue)
             dtblStats = stat.GetStatTotalsForSeasonID(False)
             If dtblStats.Rows.Count > 0 Then
-                'We have stats to process
+                'We have stats to process, into the single row that CheckForWhatsMissing may have cleared
+                If dgv.Rows.Count = 0 Then AddRowToOpponentDataGrid(dgv)
+                If dgvOppAvgs.Rows.Count = 0 Then AddRowToOpponentDataGrid(dgvOppAvgs)
                 For istatcol = 0 To dgv.Columns.Count - 1
                     'see if we are in a stat column, after row identifier columns
                     'If so there will be a numeric col name to key off of

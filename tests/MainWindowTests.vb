@@ -42,3 +42,29 @@ Public Class MainWindowTests
         Assert.Contains("Winter", sSeasonsShown)
     End Sub
 End Class
+
+''' <summary>frmMain's team list, between a team without a season and one with stats.</summary>
+Public Class TeamSwitchTests
+    Inherits UiTest
+
+    <Fact>
+    Public Sub BackFromTeamWithoutSeasonFillsOpponentGrids()
+        Dim iHawks = AddTeam("Hawks")
+        Dim iOwls = AddTeam("Owls")
+        Dim iSeasonID = AddSeason(iHawks, "Winter 2026")
+        Dim iPoints = StatTypeID(clsScorekeeper.StatField.points)
+        Dim stat As New clsStats
+        stat.InsertStatForOpponent(AddGame(iSeasonID, 1, #11/1/2026#, "Eagles"), 1, iPoints, 30)
+        stat.InsertStatForOpponent(AddGame(iSeasonID, 2, #11/8/2026#, "Jays"), 2, iPoints, 12)
+        OnUi(Sub()
+                 Dim frm As frmMain = OpenMain()
+                 frm.cbTeams.SelectedValue = iOwls
+                 Assert.Equal(0, frm.dgvOppTotals.Rows.Count)
+                 frm.cbTeams.SelectedValue = iHawks
+                 Assert.Equal("42", CStr(frm.dgvOppTotals.Rows(0).Cells(CStr(iPoints)).Value))
+                 Assert.Equal("21", CStr(frm.dgvOppAvgs.Rows(0).Cells(CStr(iPoints)).Value))
+                 AssertNoErrorDialog()
+             End Sub)
+        Assert.Equal(0, Query("SELECT * FROM Error_Log").Rows.Count)
+    End Sub
+End Class
