@@ -11,28 +11,13 @@ Public Class LineupTests
 
     Public Sub New()
         iSeasonID = AddSeason(AddTeam("Hawks"), "Winter")
-        iZoneID = AddScheme("Zone", {3, 13}, {"Center", "Guard"})
-        iBoxID = AddScheme("Box", {3, 8}, {"Center", "Wing"})
+        iZoneID = AddScheme(iSeasonID, "Zone", {3, 13}, {"Center", "Guard"})
+        iBoxID = AddScheme(iSeasonID, "Box", {3, 8}, {"Center", "Wing"})
         For Each sName As String In {"Amy", "Bob", "Cal"}
             AddPlayer(iSeasonID, sName, sName, sName.Length)
         Next
         iGameID = AddGame(iSeasonID, 1, #11/1/2026#, "Eagles")
     End Sub
-
-    Private Function AddScheme(ByVal sName As String, ByVal iBlocks() As Integer, ByVal sPositions() As String) As Integer
-        Dim scheme As New clsSchemes
-        scheme.Season_ID = iSeasonID
-        scheme.Scheme_Name = sName
-        scheme.AddScheme()
-        For i As Integer = 0 To iBlocks.Length - 1
-            Dim pos As New clsPositions
-            pos.Scheme_ID = scheme.Scheme_ID
-            pos.Block_Num = iBlocks(i)
-            pos.Position_Name = sPositions(i)
-            pos.AddPosition()
-        Next
-        Return scheme.Scheme_ID
-    End Function
 
     ''' <summary>Opens Set Lineups from the games grid and runs the steps on its first period.</summary>
     Private Sub WithLineups(ByVal steps As Action(Of frmSetLineups, ctrlLineups))

@@ -10,11 +10,7 @@ Public Class SeasonReportTests
         For Each sName As String In {"Amy", "Bob", "Cal"}
             AddPlayer(iSeasonID, sName, sName, sName.Length)
         Next
-        Dim scheme As New clsSchemes With {.Season_ID = iSeasonID, .Scheme_Name = "Zone"}
-        scheme.AddScheme()
-        For Each sPosition As String In {"Center", "Guard"}
-            Call New clsPositions With {.Scheme_ID = scheme.Scheme_ID, .Block_Num = sPosition.Length, .Position_Name = sPosition}.AddPosition()
-        Next
+        AddScheme(iSeasonID, "Zone", {3, 13}, {"Center", "Guard"})
         Dim iGameID = AddGame(iSeasonID, 1, #11/1/2026#, "Eagles")
         Dim dtblPositions = Query("SELECT * FROM Positions")
         For Each sPlaced As String In {"Amy Center 1", "Amy Guard 2", "Bob Center 2"}

@@ -4,8 +4,9 @@ Imports System.Reflection
 Public Class SeasonSetupTests
     Inherits UiTest
 
-    Private Shared Function Rows(ByVal dtbl As DataTable, ByVal sel As Func(Of DataRow, String)) As String()
-        Return dtbl.AsEnumerable().Select(sel).ToArray()
+    ''' <summary>The table's rows, those that keep passes when it is given, each as sel makes it.</summary>
+    Private Shared Function Rows(ByVal dtbl As DataTable, ByVal sel As Func(Of DataRow, String), Optional ByVal keep As Func(Of DataRow, Boolean) = Nothing) As String()
+        Return dtbl.AsEnumerable().Where(If(keep, Function(r) True)).Select(sel).ToArray()
     End Function
 
     <Fact>
@@ -111,7 +112,7 @@ Public Class SeasonSetupTests
         Assert.Equal("Motion", rowScheme("Scheme_Name"))
         Assert.Equal(iSeasonID, rowScheme("Season_ID"))
         Assert.Equal({"1 PG", "5 SG", "13 SF", "21 PF", "25 C"},
-                     Rows(Query("SELECT * FROM Positions ORDER BY Block_Num"), Function(r) If(r("Scheme_ID") = rowScheme("Scheme_ID"), r("Block_Num") & " " & r("Position_Name"), "")))
+                     Rows(Query("SELECT * FROM Positions ORDER BY Block_Num"), Function(r) r("Block_Num") & " " & r("Position_Name"), Function(r) r("Scheme_ID") = rowScheme("Scheme_ID")))
     End Sub
 
     <Fact>
@@ -120,11 +121,7 @@ Public Class SeasonSetupTests
         Dim iFall = AddSeason(iHawks, "Fall", 2)
         AddPlayer(iFall, "Amy", "Adams", 4)
         AddPlayer(iFall, "Bob", "Brown", 7)
-        Dim scheme As New clsSchemes With {.Season_ID = iFall, .Scheme_Name = "Zone"}
-        scheme.AddScheme()
-        For Each iBlock As Integer In {3, 13}
-            Call New clsPositions With {.Scheme_ID = scheme.Scheme_ID, .Block_Num = iBlock, .Position_Name = "P" & iBlock}.AddPosition()
-        Next
+        AddScheme(iFall, "Zone", {3, 13}, {"P3", "P13"})
         Answer = Function(dlg As Form)
                      If Not TypeOf dlg Is frmCopySeason Then Return False
                      CType(dlg, frmCopySeason).txtNewSeason.Text = "Spring"
@@ -143,10 +140,10 @@ Public Class SeasonSetupTests
         Assert.Equal(2, rowSpring("Number_Of_Periods"))
         Dim iSpring As Integer = rowSpring("Season_ID")
         Assert.Equal({"Amy#4", "Bob#7"}, Rows(Query("SELECT * FROM Season_Players, Players WHERE Season_Players.Player_ID = Players.Player_ID ORDER BY Player_Name"),
-                                             Function(r) If(r("Season_ID") = iSpring, r("Player_Name") & "#" & r("Player_Number"), Nothing)).Where(Function(s) s IsNot Nothing))
+                                             Function(r) r("Player_Name") & "#" & r("Player_Number"), Function(r) r("Season_ID") = iSpring))
         Dim rowZone = Query("SELECT * FROM Schemes").AsEnumerable().Single(Function(r) r("Season_ID") = iSpring)
         Assert.Equal("Zone", rowZone("Scheme_Name"))
         Assert.Equal({"3 P3", "13 P13"}, Rows(Query("SELECT * FROM Positions ORDER BY Block_Num"),
-                                              Function(r) If(r("Scheme_ID") = rowZone("Scheme_ID"), r("Block_Num") & " " & r("Position_Name"), Nothing)).Where(Function(s) s IsNot Nothing))
+                                              Function(r) r("Block_Num") & " " & r("Position_Name"), Function(r) r("Scheme_ID") = rowZone("Scheme_ID")))
     End Sub
 End Class

@@ -50,6 +50,22 @@ Public Module TestData
         Return game.Game_ID
     End Function
 
+    ''' <summary>Adds the formation with its positions on the given squares; returns the Scheme_ID.</summary>
+    Public Function AddScheme(ByVal iSeasonID As Integer, ByVal sName As String, ByVal iBlocks() As Integer, ByVal sPositions() As String) As Integer
+        Dim scheme As New clsSchemes
+        scheme.Season_ID = iSeasonID
+        scheme.Scheme_Name = sName
+        scheme.AddScheme()
+        For i As Integer = 0 To iBlocks.Length - 1
+            Dim pos As New clsPositions
+            pos.Scheme_ID = scheme.Scheme_ID
+            pos.Block_Num = iBlocks(i)
+            pos.Position_Name = sPositions(i)
+            pos.AddPosition()
+        Next
+        Return scheme.Scheme_ID
+    End Function
+
     Public Function StatTypeID(ByVal stat As clsScorekeeper.StatField) As Integer
         Return New clsStats().GetStatTypes(False).AsEnumerable().Where(Function(r) r("Stat_Type") = stat.ToString()).First()("Stat_Type_ID")
     End Function
