@@ -193,6 +193,7 @@ Public Class clsPlayers
             sAddress = util.DsStrField(ds.Tables(0), 0, "Address")
             sPlayerComments = util.DsStrField(ds.Tables(0), 0, "Player_Comments")
             bIsActive = util.BoolToString(util.DsIntField(ds.Tables(0), 0, "Is_Active"), "True", "False")
+            iPlayerNumber = util.DsIntField(ds.Tables(0), 0, "Player_Number")
          End If
 
       Catch ex As Exception
