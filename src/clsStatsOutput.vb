@@ -272,9 +272,9 @@ Public Class clsStatsOutput
                     dPerGameAvg = CDbl(iStatTotal) / CDbl(iTotalGamesForSeason)
                     sDisplayName = util.DsStrField(dtblStatTypes, iStat, "Display_Name", False, Nothing)
                     ' Cell text is "total - (avg)": 18 over 4 games gives "18 - (4.5)". The "##.#"
-                    ' format drops the leading zero, so 2 over 4 games gives "2 - (.5)". A zero
-                    ' total shows "0.0".
-                    dtblTotals.Rows(iPlayer).Item(sDisplayName) = CStr(iStatTotal) & " - (" & IIf(dPerGameAvg > 0, Format(dPerGameAvg, "##.#"), "0.0") & ")"
+                    ' format drops the leading zero, so 2 over 4 games gives "2 - (.5)". An average
+                    ' under 0.05, which "##.#" would print as nothing, shows "0.0".
+                    dtblTotals.Rows(iPlayer).Item(sDisplayName) = CStr(iStatTotal) & " - (" & IIf(dPerGameAvg >= 0.05, Format(dPerGameAvg, "##.#"), "0.0") & ")"
 
                     'update the bottom (total) row
                     TotalRow = dtblTotals.Rows(iTeamRow)
@@ -318,7 +318,7 @@ Public Class clsStatsOutput
 
                 'add the per game average to the Totals row
                 'update the bottom (total) row
-                dtblTotals.Rows(iTeamRow).Item(sDisplayName) = CStr(iStatTotal) & " - (" & IIf(dPerGameAvg > 0, Format(dPerGameAvg, "##.#"), "0.0") & ")"
+                dtblTotals.Rows(iTeamRow).Item(sDisplayName) = CStr(iStatTotal) & " - (" & IIf(dPerGameAvg >= 0.05, Format(dPerGameAvg, "##.#"), "0.0") & ")"
 
             Next
 
@@ -462,7 +462,7 @@ Public Class clsStatsOutput
                 sDisplayName = util.DsStrField(dtblStatTypes, iStat, "Display_Name", False, Nothing)
                 ' Same "total - (avg)" text as the player cells. GetStatTotalForSeason with False
                 ' selects the opponent's totals.
-                dtblTotals.Rows(0).Item(sDisplayName) = CStr(iStatTotal) & " - (" & IIf(dPerGameAvg > 0, Format(dPerGameAvg, "##.#"), "0.0") & ")"
+                dtblTotals.Rows(0).Item(sDisplayName) = CStr(iStatTotal) & " - (" & IIf(dPerGameAvg >= 0.05, Format(dPerGameAvg, "##.#"), "0.0") & ")"
 
             Next iStat
 
