@@ -425,6 +425,14 @@ Public Class clsUtilityLib
             fMinutes = fMinutes * 60
             ' Seconds are rounded with CInt here, while GetTimeForPace truncates them.
             iSeconds = CInt(fMinutes)
+            If iSeconds >= 60 Then
+                iSeconds = iSeconds - 60
+                iMinutes = iMinutes + 1
+                If iMinutes >= 60 Then
+                    iMinutes = iMinutes - 60
+                    iHours = iHours + 1
+                End If
+            End If
 
             If iMinutes < 10 Then
                 sMinutes = "0" & CStr(iMinutes)
@@ -735,10 +743,12 @@ Public Class clsUtilityLib
                 For iRows = 0 To dsDataToAdd.Tables(0).Rows.Count - 1
 
                     'add sFieldName to combo box
-                    cbComboBox.Items.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName))
+                    cbComboBox.Items.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, ""))
                     'add both values to searchable hash table
-                    hashResults.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName), _
-                        Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldID))
+                    If Not hashResults.ContainsKey(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, "")) Then
+                        hashResults.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, ""), _
+                            Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldID))
+                    End If
                 Next
             Else
                 'no results
@@ -765,10 +775,12 @@ Public Class clsUtilityLib
                 For iRows = 0 To dsDataToAdd.Tables(0).Rows.Count - 1
 
                     'add sFieldName to list box
-                    lstListBox.Items.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName))
+                    lstListBox.Items.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, ""))
                     'add both values to searchable hash table
-                    hashResults.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName), _
-                        Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldID))
+                    If Not hashResults.ContainsKey(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, "")) Then
+                        hashResults.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, ""), _
+                            Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldID))
+                    End If
                 Next
             Else
                 'no results
