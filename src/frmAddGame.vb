@@ -66,7 +66,7 @@ Public Class frmAddGame
 
     Private Sub cmdCreateGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreateGame.Click
         Try
-            If txtPlayAgainst.Text <> "" Then
+            If txtPlayAgainst.Text.Trim <> "" Then
                 ' A fresh clsGames is made for each save, so no values carry over from the
                 ' previous game.
                 game = New clsGames
@@ -84,9 +84,8 @@ Public Class frmAddGame
                     cmdCreateGame.Enabled = False
                     cmdCreateAnother.Visible = True
                     bGameAdded = True
+                    notify.SuccessNotification("Game successfully added!", "Success")
                 End If
-
-                notify.SuccessNotification("Game successfully added!", "Success")
 
             Else
                 notify.WarningNotification("Please enter an opponent.", "Missing Data Values")

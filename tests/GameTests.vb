@@ -24,6 +24,8 @@ Public Class GameTests
                      If Not TypeOf dlg Is frmAddGame Then Return False
                      Dim frmGame = CType(dlg, frmAddGame)
                      frmGame.cmdCreateGame.PerformClick()
+                     frmGame.txtPlayAgainst.Text = "   "
+                     frmGame.cmdCreateGame.PerformClick()
                      frmGame.txtPlayAgainst.Text = "Eagles"
                      frmGame.dtpickGameDate.Value = #11/1/2026#
                      frmGame.chkOurTeamHome.Checked = False
@@ -37,7 +39,7 @@ Public Class GameTests
                  Assert.Equal("Eagles", frm.dgvGames.Rows(1).Cells("Played_Against").Value)
                  AssertNoErrorDialog()
              End Sub)
-        Assert.Single(DialogsNamed("MessageBoxForm|Missing Data Values|Please enter an opponent."))
+        Assert.Equal(2, DialogsNamed("MessageBoxForm|Missing Data Values|Please enter an opponent.").Count)
         Dim rowGame = Query("SELECT * FROM Games").AsEnumerable().Single(Function(r) r("Played_Against") = "Eagles")
         Assert.Equal(iSeasonID, rowGame("Season_ID"))
         Assert.Equal(2, rowGame("Game_Number"))
