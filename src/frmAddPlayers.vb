@@ -357,8 +357,6 @@ Public Class frmAddPlayers
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
 
         Try
-            bPlayerSaved = True
-
             FillPlayerClass()
 
             ' An empty hidden ID box means a new player. ClearPlayerInfo empties it, and
@@ -371,6 +369,7 @@ Public Class frmAddPlayers
                 player.UpdatePlayer()
                 player.UpdatePlayerInSeason()
             End If
+            bPlayerSaved = True
 
             ' The grid is reloaded so that it shows what was just written.
             FillPlayerDataGrid()
@@ -500,8 +499,8 @@ Public Class frmAddPlayers
 
             'Ensure he is not already a member of the season's roster
             If player.IsPlayerOnTeamThisSeason = False Then
-                bPlayerSaved = True
                 player.AddPlayerToSeason()
+                bPlayerSaved = True
                 FillPlayerDataGrid()
             Else
                 notify.WarningNotification("Player is already on the team.", "Player on Team")
@@ -635,6 +634,9 @@ Public Class frmAddPlayers
 
 
             Next
+
+            drawFont.Dispose()
+            drawFontBold.Dispose()
 
         Catch ex As Exception
             notify.ErrorNotification("Could not print.", (New clsErrorHandler).InsertError("frmAddPlayers.PrintDocument1_PrintPage->" & ex.Message), "Program Error")
