@@ -140,7 +140,7 @@ Public Class frmBackup
                     If .FileExists(txtRestoreFolder.Text.Trim & "\" & sDB_Name) Then
                         ' If this copy throws, the key file copied above stays in place and
                         ' bFilesRestored stays False.
-                        .CopyFile(txtRestoreFolder.Text.Trim & "\" & sDB_Name, sDB_Name, True)
+                        .CopyFile(txtRestoreFolder.Text.Trim & "\" & sDB_Name, Application.StartupPath & "\" & sDB_Name, True)
                         bDBFile = True
                         ' Same joining rule as the backup message.
                         sWhatUp &= IIf(sWhatUp <> "", " and ", "")
