@@ -185,6 +185,7 @@ Public Class frmDrillSelect
             ' Determine which cell was clicked
             If e.ColumnIndex = 4 Then ' Select
                 ' If drill is being passed off to the drill planner
+                Me.sSelectedDrill = Me.txtDrill.Text
                 RaiseEvent DrillSelected(Me.dgvDrills.Rows(e.RowIndex).Cells("Drill_Name").FormattedValue, Me.txtDrill.Text)
             ElseIf e.ColumnIndex = 5 Then
                 ' Open drill edit form
