@@ -240,6 +240,7 @@ Public Class frmMain
                 dgvOppAvgs.Rows.Clear()
             Else
                 'We have teams and seasons
+                cmdTeams.ForeColor = Color.FromKnownColor(KnownColor.ControlText)
                 cmdSeasons.ForeColor = Color.FromKnownColor(KnownColor.ControlText)
                 cmdSeasons.Enabled = True
                 SeasonsToolStripMenuItem.Enabled = True
@@ -835,6 +836,10 @@ Public Class frmMain
             ' Only the totals grids are passed in. The averages grids are filled as a side effect
             ' of these two calls.
             AddPlayerStatsToDataGrid(dgvPlayerTotals)
+            dgvOppTotals.Rows.Clear()
+            dgvOppAvgs.Rows.Clear()
+            AddRowToOpponentDataGrid(dgvOppTotals)
+            AddRowToOpponentDataGrid(dgvOppAvgs)
             AddOpponentStatsToDataGrid(dgvOppTotals)
         Catch ex As Exception
             Throw New Exception("frmMain.FillResultsDataGrid->" & ex.Message, ex)
@@ -1170,9 +1175,7 @@ Public Class frmMain
             stat.Season_ID = CInt(cbSeasons.SelectedValue)
             dtblStats = stat.GetStatTotalsForSeasonID(False)
             If dtblStats.Rows.Count > 0 Then
-                'We have stats to process, into the single row that CheckForWhatsMissing may have cleared
-                If dgv.Rows.Count = 0 Then AddRowToOpponentDataGrid(dgv)
-                If dgvOppAvgs.Rows.Count = 0 Then AddRowToOpponentDataGrid(dgvOppAvgs)
+                'We have stats to process
                 For istatcol = 0 To dgv.Columns.Count - 1
                     'see if we are in a stat column, after row identifier columns
                     'If so there will be a numeric col name to key off of

@@ -67,4 +67,27 @@ Public Class TeamSwitchTests
              End Sub)
         Assert.Equal(0, Query("SELECT * FROM Error_Log").Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub NextSeasonShowsNoOpponentStatOfThePreviousOne()
+        Dim iHawks = AddTeam("Hawks")
+        Dim iWinter = AddSeason(iHawks, "Winter 2026")
+        Dim iSpring = AddSeason(iHawks, "Spring 2027")
+        Dim iPoints = StatTypeID(clsScorekeeper.StatField.points)
+        Dim iFouls = StatTypeID(clsScorekeeper.StatField.fouls)
+        Dim stat As New clsStats
+        Dim iGameID = AddGame(iWinter, 1, #11/1/2026#, "Eagles")
+        stat.InsertStatForOpponent(iGameID, 1, iPoints, 30)
+        stat.InsertStatForOpponent(iGameID, 1, iFouls, 6)
+        stat.InsertStatForOpponent(AddGame(iSpring, 1, #3/1/2027#, "Jays"), 1, iPoints, 12)
+        OnUi(Sub()
+                 Dim frm As frmMain = OpenMain()
+                 frm.cbSeasons.SelectedValue = iWinter
+                 Assert.Equal("6", CStr(frm.dgvOppTotals.Rows(0).Cells(CStr(iFouls)).Value))
+                 frm.cbSeasons.SelectedValue = iSpring
+                 Assert.Equal("12", CStr(frm.dgvOppTotals.Rows(0).Cells(CStr(iPoints)).Value))
+                 Assert.Equal("0", CStr(frm.dgvOppTotals.Rows(0).Cells(CStr(iFouls)).Value))
+                 Assert.Equal("0", CStr(frm.dgvOppAvgs.Rows(0).Cells(CStr(iFouls)).Value))
+             End Sub)
+    End Sub
 End Class
