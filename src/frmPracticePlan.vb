@@ -152,6 +152,7 @@ Public Class frmPracticePlan
             yPos = yPos + (yDelta * 1)
 
             e.Graphics.DrawString(rtxtPlan.Text, myFont, Brushes.Black, 25, yPos)
+            myFont.Dispose()
 
         Catch ex As Exception
             Dim errhandler As New clsErrorHandler
