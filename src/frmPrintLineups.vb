@@ -43,7 +43,7 @@ Public Class frmPrintLineups
             notify = New clsNotify
             stat = New clsStats
 
-            If (iGameID = -1) Then iGameID = 14
+            If (iGameID = -1) Then Throw New Exception("No game selected.")
 
 
             ' The default font is set on the label because the print path reads it from there.
@@ -760,8 +760,8 @@ Public Class frmPrintLineups
             ReDim sRowValues(iColCount)
             For iCol = 0 To dtblStatTypes.Rows.Count - 1
                 sRowValues(iCol) = 0
-                dtblTotals.Rows.Add(sRowValues)
             Next
+            dtblTotals.Rows.Add(sRowValues)
 
         Catch ex As Exception
 
