@@ -114,6 +114,8 @@ Partial Public Class frmScorekeeper
                     sPlay = "Made 2pt"
                 ElseIf strValue = "1" Then
                     sPlay = "Made FT"
+                Else
+                    sPlay = ""
                 End If
                 ' IsHome and StatVal are read and added through late binding. A StatVal that
                 ' cannot convert to a number throws here and aborts the whole rebuild.
