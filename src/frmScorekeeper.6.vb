@@ -359,6 +359,7 @@ Partial Public Class frmScorekeeper
                     iSec = 59
                 Else  'Time is up, stop the timer
                     GameTimer.Stop()
+                    cmdStartStop.Text = "Start"
                 End If
             Else
                 iSec -= 1
