@@ -41,6 +41,10 @@ Public Class frmSeasonPositionCount
                 myutil.FillTeamsComboBox(cbTeams)
                 myutil.FillSeasonsComboBox(cbSeasons, cbTeams.SelectedValue)
 
+                If iTeamID > 0 Then
+                    cbTeams.SelectedValue = iTeamID
+                End If
+
                 If iTeamID > 0 And iSeasonID > 0 Then
                     'If you come here after being in another form,
                     'then the team and season must be pre-selected
@@ -86,7 +90,9 @@ Public Class frmSeasonPositionCount
 
     Private Sub cbTeams_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTeams.SelectedIndexChanged
         Try
-            iTeamID = cbTeams.SelectedValue
+            If bFormBuilt Then
+                iTeamID = cbTeams.SelectedValue
+            End If
             myutil.FillSeasonsComboBox(cbSeasons, cbTeams.SelectedValue)
         Catch ex As Exception
             Dim error1 As New clsErrorHandler()
