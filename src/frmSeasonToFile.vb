@@ -260,7 +260,7 @@ Public Class frmSeasonToFile
                 End If
             Next
 
-            If mySeasonToFile.Include_Index = True Then
+            If mySeasonToFile.Include_Index = True AndAlso e.Cancel = False Then
                 'call method to output an index file
                 mySeasonToFile.OutputIndexFile(alSeasons)
             End If
@@ -268,6 +268,7 @@ Public Class frmSeasonToFile
         Catch ex As Exception
             Dim errs As New clsErrorHandler
             notify.ErrorNotification("Could not write files.", errs.InsertError("frmSeasonToFile.BackgroundWorker1_DoWork->" & ex.Message), "Program Error")
+            Throw
 
         End Try
     End Sub
@@ -283,7 +284,9 @@ Public Class frmSeasonToFile
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Try
-            If e.Cancelled = False Then
+            If e.Error IsNot Nothing Then
+                ProgressBar1.Value = 0
+            ElseIf e.Cancelled = False Then
                 notify.SuccessNotification("Successfully wrote the file(s)!", "Success")
             Else
                 notify.WarningNotification("Process Cancelled.", "Cancelled")
