@@ -265,7 +265,7 @@ Public Class frmSetLineups
                     If iIn > 0 Then iIn -= 1
                     dtblPlayerPos.Rows(i).Item(sPositionName) = iIn
                     iOut = util.DsIntField(dtblPlayerPos, i, sOutText, season.Number_Of_Periods)
-                    If iOut <= season.Number_Of_Periods Then
+                    If iOut < season.Number_Of_Periods Then
                         iOut += 1
                     End If
                     dtblPlayerPos.Rows(i).Item(sOutText) = iOut
