@@ -35,6 +35,8 @@ Partial Public Class frmSimpleScorekeeper
                         strStatDesc = "Made 2pt"
                     Case "1"
                         strStatDesc = "Made FT"
+                    Case Else
+                        strStatDesc = ""
                 End Select
 
                 If drRow("IsHome") = True Then
