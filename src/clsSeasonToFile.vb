@@ -348,12 +348,12 @@ Public Class clsSeasonToFile
                 iPeriodPoints = stat.GetStatTotalForSeasonAndPeriod(clsScorekeeper.StatField.points.ToString, True, iPeriod)
                 ' Average is points divided by the season's game count, formatted "##.#". 45
                 ' points over 6 games shows 7.5. 3 points over 6 games shows ".5", because "##.#"
-                ' drops a leading zero. An average under 0.05 writes the literal "0.0".
-                sbFinalOutput.AppendLine("<td>" & iPeriodPoints & " - (" & IIf(iPeriodPoints / iGameTotal >= 0.05, Format(iPeriodPoints / iGameTotal, "##.#"), "0.0") & ")</td>")
+                ' drops a leading zero.
+                sbFinalOutput.AppendLine("<td>" & iPeriodPoints & " - (" & util.FormatAverage(iPeriodPoints / iGameTotal) & ")</td>")
                 iOverallTotal = iOverallTotal + iPeriodPoints
             Next
             'Add overall total
-            sbFinalOutput.AppendLine("<td><strong>" & iOverallTotal & " - (" & IIf(iOverallTotal / iGameTotal >= 0.05, Format(iOverallTotal / iGameTotal, "##.#"), "0.0") & ")</strong></td>")
+            sbFinalOutput.AppendLine("<td><strong>" & iOverallTotal & " - (" & util.FormatAverage(iOverallTotal / iGameTotal) & ")</strong></td>")
             'Get opponent points by period.
             iOverallTotal = 0
             ' iOverallTotal was reset above, so the opponent total does not include the team's
@@ -361,11 +361,11 @@ Public Class clsSeasonToFile
             sbFinalOutput.AppendLine("<tr><th>Opponent</th>")
             For iPeriod = 1 To season.Number_Of_Periods
                 iPeriodPoints = stat.GetStatTotalForSeasonAndPeriod(clsScorekeeper.StatField.points.ToString, False, iPeriod)
-                sbFinalOutput.AppendLine("<td>" & iPeriodPoints & " - (" & IIf(iPeriodPoints / iGameTotal >= 0.05, Format(iPeriodPoints / iGameTotal, "##.#"), "0.0") & ")</td>")
+                sbFinalOutput.AppendLine("<td>" & iPeriodPoints & " - (" & util.FormatAverage(iPeriodPoints / iGameTotal) & ")</td>")
                 iOverallTotal = iOverallTotal + iPeriodPoints
             Next
             'Add overall total
-            sbFinalOutput.AppendLine("<td><strong>" & iOverallTotal & " - (" & IIf(iOverallTotal / iGameTotal >= 0.05, Format(iOverallTotal / iGameTotal, "##.#"), "0.0") & ")</strong></td>")
+            sbFinalOutput.AppendLine("<td><strong>" & iOverallTotal & " - (" & util.FormatAverage(iOverallTotal / iGameTotal) & ")</strong></td>")
             sbFinalOutput.AppendLine("</table>")
             Return sbFinalOutput
         Catch ex As Exception

@@ -271,10 +271,9 @@ Public Class clsStatsOutput
                     'we have them. These should be displayed "under" the total
                     dPerGameAvg = CDbl(iStatTotal) / CDbl(iTotalGamesForSeason)
                     sDisplayName = util.DsStrField(dtblStatTypes, iStat, "Display_Name", False, Nothing)
-                    ' Cell text is "total - (avg)": 18 over 4 games gives "18 - (4.5)". The "##.#"
-                    ' format drops the leading zero, so 2 over 4 games gives "2 - (.5)". An average
-                    ' under 0.05, which "##.#" would print as nothing, shows "0.0".
-                    dtblTotals.Rows(iPlayer).Item(sDisplayName) = CStr(iStatTotal) & " - (" & IIf(dPerGameAvg >= 0.05, Format(dPerGameAvg, "##.#"), "0.0") & ")"
+                    ' Cell text is "total - (avg)": 18 over 4 games gives "18 - (4.5)", and 2 over 4
+                    ' games gives "2 - (.5)".
+                    dtblTotals.Rows(iPlayer).Item(sDisplayName) = CStr(iStatTotal) & " - (" & util.FormatAverage(dPerGameAvg) & ")"
 
                     'update the bottom (total) row
                     TotalRow = dtblTotals.Rows(iTeamRow)
@@ -318,7 +317,7 @@ Public Class clsStatsOutput
 
                 'add the per game average to the Totals row
                 'update the bottom (total) row
-                dtblTotals.Rows(iTeamRow).Item(sDisplayName) = CStr(iStatTotal) & " - (" & IIf(dPerGameAvg >= 0.05, Format(dPerGameAvg, "##.#"), "0.0") & ")"
+                dtblTotals.Rows(iTeamRow).Item(sDisplayName) = CStr(iStatTotal) & " - (" & util.FormatAverage(dPerGameAvg) & ")"
 
             Next
 
@@ -462,7 +461,7 @@ Public Class clsStatsOutput
                 sDisplayName = util.DsStrField(dtblStatTypes, iStat, "Display_Name", False, Nothing)
                 ' Same "total - (avg)" text as the player cells. GetStatTotalForSeason with False
                 ' selects the opponent's totals.
-                dtblTotals.Rows(0).Item(sDisplayName) = CStr(iStatTotal) & " - (" & IIf(dPerGameAvg >= 0.05, Format(dPerGameAvg, "##.#"), "0.0") & ")"
+                dtblTotals.Rows(0).Item(sDisplayName) = CStr(iStatTotal) & " - (" & util.FormatAverage(dPerGameAvg) & ")"
 
             Next iStat
 

@@ -368,6 +368,17 @@ Public Class clsUtilityLib
         End Try
     End Function
 
+    Public Function FormatAverage(ByVal dAverage As Double) As String
+        Try
+            ' "##.#" drops a leading zero, so 0.5 gives ".5", and prints an average under 0.05 as
+            ' nothing, so such an average is written "0.0".
+            Return CStr(IIf(dAverage >= 0.05, Format(dAverage, "##.#"), "0.0"))
+
+        Catch ex As Exception
+            Throw New Exception("clsUtilityLib.FormatAverage->" & ex.Message, ex)
+        End Try
+    End Function
+
     Public Function ComputeKilometers(ByVal sMiles As String) As String
         'Note, the dblMilesToKilometers value must match the value in clsClubSeminars.vb
         Try

@@ -476,8 +476,7 @@ Public Class frmPrintLineups
                     'Format stat total to one decimal point
                     dAveCount = iStatTotal / (game.Game_Number - 1)
                     sStatDisplayName = util.DsStrField(dtblStatTypes, iCol, "Display_Name", False, Nothing)
-                    ' An average under 0.05, which "##.#" would print as nothing, prints as "0.0".
-                    dtblTotals.Rows(iRow).Item(sStatDisplayName) = IIf(dAveCount >= 0.05, Format(dAveCount, "##.#"), "0.0")
+                    dtblTotals.Rows(iRow).Item(sStatDisplayName) = util.FormatAverage(dAveCount)
 
                     'Totals row.
                     dtblTotals.Rows(iTotalRow).Item(sStatDisplayName) += iStatTotal
@@ -503,7 +502,7 @@ Public Class frmPrintLineups
 
                 ' The Totals row uses the same divisor as the player rows.
                 dAveCount = iStatTotal / (game.Game_Number - 1)
-                dtblTotals.Rows(iTotalRow).Item(sStatDisplayName) = IIf(dAveCount >= 0.05, Format(dAveCount, "##.#"), "0.0")
+                dtblTotals.Rows(iTotalRow).Item(sStatDisplayName) = util.FormatAverage(dAveCount)
 
             Next
 
@@ -727,7 +726,7 @@ Public Class frmPrintLineups
                 dAveCount = iStatTotal / (game.Game_Number - 1)
                 sStatDisplayName = util.DsStrField(dtblStatTypes, iCol, "Display_Name", False, Nothing)
                 ' Only row 0 is written here, and it is the only row OutputOpponentTotals prints.
-                dtblTotals.Rows(0).Item(sStatDisplayName) = IIf(dAveCount >= 0.05, Format(dAveCount, "##.#"), "0.0")
+                dtblTotals.Rows(0).Item(sStatDisplayName) = util.FormatAverage(dAveCount)
 
             Next
 
