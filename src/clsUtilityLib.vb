@@ -740,6 +740,7 @@ Public Class clsUtilityLib
         'so the value can be used wherever it is needed.
 
         Dim iRows As Integer
+        Dim sName As String
 
         Try
             ' ByRef, so the caller gets a new table each time. Any earlier table passed in is
@@ -753,11 +754,12 @@ Public Class clsUtilityLib
                 'rows were returned
                 For iRows = 0 To dsDataToAdd.Tables(0).Rows.Count - 1
 
+                    sName = Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, "")
                     'add sFieldName to combo box
-                    cbComboBox.Items.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, ""))
+                    cbComboBox.Items.Add(sName)
                     'add both values to searchable hash table
-                    If Not hashResults.ContainsKey(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, "")) Then
-                        hashResults.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, ""), _
+                    If Not hashResults.ContainsKey(sName) Then
+                        hashResults.Add(sName, _
                             Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldID))
                     End If
                 Next
@@ -776,6 +778,7 @@ Public Class clsUtilityLib
     Public Sub FillListBox(ByRef lstListBox As ListBox, ByRef dsDataToAdd As DataSet, _
             ByRef hashResults As Hashtable, ByVal sFieldName As String, ByVal sFieldID As String)
         Dim iRows As Integer
+        Dim sName As String
 
         Try
             hashResults = New Hashtable
@@ -785,11 +788,12 @@ Public Class clsUtilityLib
                 'rows were returned
                 For iRows = 0 To dsDataToAdd.Tables(0).Rows.Count - 1
 
+                    sName = Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, "")
                     'add sFieldName to list box
-                    lstListBox.Items.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, ""))
+                    lstListBox.Items.Add(sName)
                     'add both values to searchable hash table
-                    If Not hashResults.ContainsKey(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, "")) Then
-                        hashResults.Add(Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldName, False, ""), _
+                    If Not hashResults.ContainsKey(sName) Then
+                        hashResults.Add(sName, _
                             Me.DsStrField(dsDataToAdd.Tables(0), iRows, sFieldID))
                     End If
                 Next
