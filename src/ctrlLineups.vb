@@ -592,10 +592,14 @@ Public Class ctrlLineups
                     End If
                 End If
             Next
-            ' Every player is out until placed on the new scheme. The first scheme is laid out
-            ' while the control loads, before ShowPlayers has built the list.
+            ' Every player is out until placed on the new scheme, and each one placed before is
+            ' reported removed. The first scheme is laid out while the control loads, before
+            ' ShowPlayers has built the list.
             If hashPlayerPositions IsNot Nothing Then
                 For Each sPlayerName As String In New ArrayList(hashPlayerPositions.Keys)
+                    If hashPlayerPositions(sPlayerName) <> sOutText Then
+                        RaiseEvent PlayerRemoved(sPlayerName, hashPlayerPositions(sPlayerName), cbSchemes.SelectedValue)
+                    End If
                     hashPlayerPositions(sPlayerName) = sOutText
                 Next
             End If

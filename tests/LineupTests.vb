@@ -97,6 +97,8 @@ Public Class LineupTests
                         Drop(ctl, "Amy", 3)
                         Drop(ctl, "Cal", 13)
                         ctl.cbSchemes.SelectedValue = iBoxID
+                        Assert.Equal(New String() {"4", "4", "4"}, frm.dgvPositions.Rows.Cast(Of DataGridViewRow)() _
+                            .Select(Function(r) r.Cells("Out").Value.ToString()).ToArray())
                         ctl.cmdSavePositions.PerformClick()
                         Assert.Empty(StoredLineup())
                         Drop(ctl, "Cal", 8)
