@@ -35,7 +35,8 @@ Public Class ctrlLineups
     ''' </summary>
     Public Event PlayerPositioned(ByVal sPlayerName As String, ByVal sPositionName As String, ByVal iSchemeID As Integer)
     ''' <summary>
-    ''' Raised after a right-click removal, with the name of the position that was freed.
+    ''' Raised after a right-click removal, and for each placed player when the scheme changes,
+    ''' with the name of the position that was freed.
     ''' </summary>
     Public Event PlayerRemoved(ByVal sPlayerName As String, ByVal sPositionName As String, ByVal iSchemeID As Integer)
     Public Event GridReset()
